@@ -37,6 +37,29 @@ Public Class Main
         AddHandler Me.Load, AddressOf Form1_Load
     End Sub
 
+    ''' <summary>
+    ''' Creates the playback devices that initiate and getwindow use and the capture buffer that
+    ''' rec_Click starts.
+    ''' </summary>
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        dev = New Device
+        rdev = New Device
+        cap = New Capture
+        format = New WaveFormat
+        format.FormatTag = WaveFormatTag.Pcm
+        format.SamplesPerSecond = 8000
+        format.BitsPerSample = 8
+        format.Channels = 1
+        format.BlockAlign = 1
+        format.AverageBytesPerSecond = 8000
+        capbfrdesc = New CaptureBufferDescription
+        capbfrdesc.Format = format
+        ' One second of 8 kHz mono 8-bit PCM, 8000 bytes: rec_Click hands BufferBytes to ChrW,
+        ' which takes no more than 65535.
+        capbfrdesc.BufferBytes = format.AverageBytesPerSecond
+        capbfr = New CaptureBuffer(capbfrdesc, cap)
+    End Sub
+
     Private Sub Form1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
         Toolbar.Close()
     End Sub
@@ -123,10 +146,8 @@ Public Class Main
         gap = 0.0
     End Sub
 
-    ''' <summary>
-    ''' Expects all four buffers to exist; they are Nothing until initiate has run.
-    ''' </summary>
     Public Sub disposeall()
+        If str1 Is Nothing Then Exit Sub
         'Dispose all buffers 
         str1.Dispose()
         str2.Dispose()
@@ -136,6 +157,7 @@ Public Class Main
 
     'Used to control Volume
     Private Sub TrackBar1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar1.Scroll
+        If str1 Is Nothing Then Exit Sub
         ' All four buffers are gated on str1's playing state.
         If str1.Status.Playing = True Then
             ' Volume is in hundredths of a decibel below full, so the track bar range of -5000 to
@@ -155,7 +177,7 @@ Public Class Main
 
     Sub initiate()
         selectmode(mode.SelectedIndex)
-        filename = "D:\Raaga Master\Raaga Master\Raaga Master\Resources\amid2.wav"
+        filename = Path.Combine(Application.StartupPath, "Resources", "amid2.wav")
         cnt = "str1" 'Initialize loop to str1 for circular buffer
 
         str1desc = New BufferDescription
@@ -200,8 +222,8 @@ Public Class Main
     End Sub
 
     Private Sub pitch_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pitch.SelectedIndexChanged
-        selectmode(mode.SelectedIndex)
         ptindex = pitch.SelectedIndex
+        selectmode(mode.SelectedIndex)
         ' String 1 sits seven steps above the pitch and wraps within the 18 entries: index 5 gives
         ' 12, index 14 gives 21 Mod 18 = 3.
         s1.SelectedIndex = (ptindex + 7) Mod 18
@@ -294,11 +316,27 @@ Public Class Main
         Dim kd As Int32
         wstream = New StreamWriter("D:\test.wav")
         capbfr.Start(True)
+        job = "rec"
         For kd = 1 To 1000000
             bytes(kd) = ChrW(capbfr.Caps.BufferBytes)
             wstream.Write(bytes(kd))
 
         Next
+        wstream.Close()
+    End Sub
+
+    Private Sub pracreset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pracreset.Click
+        ph = 0
+        pm = 0
+        ps = 0
+        practime.Text = "00:00:00"
+    End Sub
+
+    Private Sub recreset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles recreset.Click
+        rh = 0
+        rm = 0
+        rs = 0
+        rectime.Text = "00:00:00"
     End Sub
 
     Private Sub Label6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label11.Click

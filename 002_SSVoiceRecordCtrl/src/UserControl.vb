@@ -216,7 +216,7 @@ Public Class UserControl
         ' Every later command addresses the device by the alias "capture", so this open must
         ' come first.
         MyCommand = "open new type waveaudio alias capture"
-        MyReturn = Nothing
+        MyReturn = ""
         retVal = mciSendString(MyCommand, MyReturn, 0, 0)
 
         ' The format must be set before "record capture", because recording starts with
@@ -226,11 +226,11 @@ Public Class UserControl
             & " bitspersample " & lBits _
             & " alignment " & iBlockAlign _
             & " bytespersec " & lBytesPerSec
-        MyReturn = Nothing
+        MyReturn = ""
         retVal = mciSendString(MyCommand, MyReturn, 0, 0)
 
         MyCommand = "record capture"
-        MyReturn = Nothing
+        MyReturn = ""
         retVal = mciSendString(MyCommand, MyReturn, 0, 0)
 
         xState = MyState.Recording
@@ -267,12 +267,12 @@ LocalError:
         'コマンドを実行する
 
         MyCommand = "save capture """ & FName & """"
-        MyReturn = Nothing
+        MyReturn = ""
         retVal = mciSendString(MyCommand, MyReturn, 0, 0)
 
         ' Closing frees the "capture" alias so a later StartRecord can open it again.
         MyCommand = "close capture"
-        MyReturn = Nothing
+        MyReturn = ""
         retVal = mciSendString(MyCommand, MyReturn, 0, 0)
 
         xState = MyState.Idle
@@ -286,7 +286,7 @@ LocalError:
         'エラーの処理
 
         MyCommand = "close capture"
-        MyReturn = Nothing
+        MyReturn = ""
         retVal = mciSendString(MyCommand, MyReturn, 0, 0)
 
         StopRecord = False
@@ -304,7 +304,7 @@ LocalError:
         Dim MyCommand As String
         Dim MyReturn As String
         MyCommand = "close capture"
-        MyReturn = Nothing
+        MyReturn = ""
         retVal = mciSendString(MyCommand, MyReturn, 0, 0)
         xState = MyState.Idle
         Timer1.Enabled = False
@@ -350,13 +350,13 @@ LocalError:
         ' the same recording. In Idle nothing is sent and True is still returned.
         If xState = MyState.Paused Then     'Start Recording
             MyCommand = "record capture"
-            MyReturn = Nothing
+            MyReturn = ""
             retVal = mciSendString(MyCommand, MyReturn, 0, 0)
             xState = MyState.Recording
             Timer1.Enabled = True
         ElseIf xState = MyState.Recording Then ' Pause Recording
             MyCommand = "pause capture"
-            MyReturn = Nothing
+            MyReturn = ""
             retVal = mciSendString(MyCommand, MyReturn, 0, 0)
             xState = MyState.Paused
             Timer1.Enabled = False
@@ -382,9 +382,9 @@ LocalError:
         Dim MyString As String
 
         s = Space(20)
-        MyString = "status alise position"
+        MyString = "status capture position"
         lRet = mciSendString(MyString, s, 255, &H1)
-        DIFF = CLng(Str(s) * DIFF)
+        DIFF = Val(s)
     End Sub
 
 End Class
