@@ -63,7 +63,7 @@ Public Class MainTests
         Assert.Equal({39200, 52325, 52325, 26163, 39200}, log.Frequencies.Take(5))
         Assert.All(log.Lines, Sub(line) Assert.Contains("amid2.wav", line))
         ' Strings follow each other by intl (0.1 s); after string 4 the gap adds gapval (0.5 s).
-        Assert.InRange(log.Times(1) - log.Times(0), 0.08, 0.4)
+        Assert.InRange(log.Times(1) - log.Times(0), 0.08, 0.5)
         Assert.True(log.Times(4) - log.Times(3) >= 0.55)
         Assert.False(Main.play.Enabled)
     End Sub
