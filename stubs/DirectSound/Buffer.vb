@@ -88,17 +88,11 @@ Public Class BufferDescription
 End Class
 
 Public Structure BufferStatus
-    Private ReadOnly isPlaying As Boolean
+    Public ReadOnly Playing As Boolean
 
-    Public Sub New(ByVal playing As Boolean)
-        isPlaying = playing
+    Public Sub New(ByVal isPlaying As Boolean)
+        Playing = isPlaying
     End Sub
-
-    Public ReadOnly Property Playing As Boolean
-        Get
-            Return isPlaying
-        End Get
-    End Property
 End Structure
 
 Public Enum BufferPlayFlags
