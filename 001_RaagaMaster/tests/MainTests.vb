@@ -31,8 +31,8 @@ Public Class MainTests
         Return True
     End Function
 
-    ''' <summary>Raises an event the way user input does, through the control's protected On method.</summary>
-    Private Shared Sub Raise(ByVal control As Control, ByVal onMethod As String)
+    ''' <summary>Raises an event the way user input or a timer does, through the protected On method.</summary>
+    Private Shared Sub Raise(ByVal control As Object, ByVal onMethod As String)
         control.GetType().GetMethod(onMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
     End Sub
 
@@ -143,30 +143,37 @@ Public Class MainTests
         Try
             Main.rec.PerformClick()
             Assert.Equal(1000000, File.ReadAllText("D:\test.wav").Length)
-            Assert.True(Pump(Function() Main.rectime.Text = "00:00:02"))
+            Assert.True(Pump(Function() Main.rectime.Text <> "00:00:00"))
+            Dim counted As String = Main.rectime.Text
+            Assert.True(Pump(Function() Main.rectime.Text <> counted))
             Assert.Equal("00:00:00", Main.practime.Text)
         Finally
             File.Delete("D:\test.wav")
         End Try
     End Sub
 
+    ' Mono can deliver several ticks in one DoEvents, so the timer stops before each reset and then
+    ' ticks once by hand.
     <Fact>
     Public Sub EachResetButtonZeroesItsOwnTime()
         Main.Timer2.Interval = 50
         PlaySaPaAtC()
-        Assert.True(Pump(Function() Main.practime.Text = "00:00:02"))
+        Assert.True(Pump(Function() Main.practime.Text <> "00:00:00"))
+        Main.Timer2.Stop()
         Main.pracreset.PerformClick()
         Assert.Equal("00:00:00", Main.practime.Text)
-        Assert.True(Pump(Function() Main.practime.Text <> "00:00:00"))
+        Raise(Main.Timer2, "OnTick")
         Assert.Equal("00:00:01", Main.practime.Text)
         Try
+            Main.Timer2.Start()
             Main.rec.PerformClick()
-            Assert.True(Pump(Function() Main.rectime.Text = "00:00:02"))
+            Assert.True(Pump(Function() Main.rectime.Text <> "00:00:00"))
+            Main.Timer2.Stop()
             Dim practice As String = Main.practime.Text
             Main.recreset.PerformClick()
             Assert.Equal("00:00:00", Main.rectime.Text)
             Assert.Equal(practice, Main.practime.Text)
-            Assert.True(Pump(Function() Main.rectime.Text <> "00:00:00"))
+            Raise(Main.Timer2, "OnTick")
             Assert.Equal("00:00:01", Main.rectime.Text)
         Finally
             File.Delete("D:\test.wav")
