@@ -130,6 +130,7 @@ Public Class Main
         Timer1.Interval = intl.Value * 1000
         Timer1.Start()
         selectmode(mode.SelectedIndex)
+        disposeall()
         initiate()
         job = "play"
         stp.Enabled = True
@@ -153,6 +154,8 @@ Public Class Main
         str2.Dispose()
         str3.Dispose()
         str4.Dispose()
+        ' Nothing again, so this guard and TrackBar1_Scroll's skip the disposed buffers.
+        str1 = Nothing
     End Sub
 
     'Used to control Volume

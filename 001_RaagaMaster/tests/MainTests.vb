@@ -86,7 +86,7 @@ Public Class MainTests
         Dim sounded As Integer = log.Lines.Count
         Pump(Function() False, 1)
         Assert.Equal(sounded, log.Lines.Count)
-        Assert.False(Buffer("str1").Status.Playing)
+        Assert.Null(Buffer("str1"))
         Assert.True(Main.play.Enabled)
         Assert.False(Main.stp.Enabled)
     End Sub
@@ -125,6 +125,9 @@ Public Class MainTests
         For Each name As String In {"str1", "str2", "str3", "str4"}
             Assert.Equal(-2000, Buffer(name).Volume)
         Next
+        ' After stop the buffers are disposed, and the slider leaves them alone.
+        Main.stp.PerformClick()
+        Raise(Main.TrackBar1, "OnScroll")
     End Sub
 
     <Fact>

@@ -6,6 +6,8 @@ Partial Class UserControl
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing Then
+            ' A recording still open is saved and closed, as at termination.
+            If xState <> MyState.Idle Then Class_Terminate_Renamed()
             If Not (components Is Nothing) Then
                 components.Dispose()
             End If
@@ -26,7 +28,7 @@ Partial Class UserControl
         '
         'Timer1
         '
-        Me.Timer1.Enabled = True
+        Me.Timer1.Enabled = False
         '
         'UserControl
         '

@@ -218,6 +218,8 @@ Public Class UserControl
         MyCommand = "open new type waveaudio alias capture"
         MyReturn = ""
         retVal = mciSendString(MyCommand, MyReturn, 0, 0)
+        ' A device that does not open (the alias still open, or no input device) returns False.
+        If retVal <> 0 Then Exit Function
 
         ' The format must be set before "record capture", because recording starts with
         ' whatever format the device holds.
@@ -288,6 +290,8 @@ LocalError:
         MyCommand = "close capture"
         MyReturn = ""
         retVal = mciSendString(MyCommand, MyReturn, 0, 0)
+        xState = MyState.Idle
+        Timer1.Enabled = False
 
         StopRecord = False
         Throw New ArgumentException("File Name Not Specified.")

@@ -26,6 +26,8 @@ Public Class UserControlTests
         recorder.FileName = file
         recorder.SoundFormat = UserControl.SoundFormats.Stereo_176kbps_16_Bit
         Assert.True(recorder.StartRecord())
+        ' The device is open under its alias already, so a second start fails.
+        Assert.False(recorder.StartRecord())
         Assert.Equal(UserControl.MyState.Recording, recorder.State)
         Threading.Thread.Sleep(100)
         Assert.True(recorder.PauseRecord())
@@ -78,7 +80,8 @@ Public Class UserControlTests
     Public Sub DiffGrowsWhileRecording()
         recorder.FileName = file
         Pump(0.3)
-        Assert.Equal(0.0, recorder.DIFF)
+        ' The timer does not tick before a recording starts, so DIFF is still unset.
+        Assert.Null(recorder.DIFF)
         recorder.StartRecord()
         Pump(0.3)
         Dim first As Double = recorder.DIFF

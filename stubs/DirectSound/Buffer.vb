@@ -31,7 +31,8 @@ Public Class Buffer
 
     Public ReadOnly Property Status As BufferStatus
         Get
-            Return New BufferStatus(Not disposed AndAlso DateTime.UtcNow < playingUntil)
+            If disposed Then Throw New ObjectDisposedException(fileName)
+            Return New BufferStatus(DateTime.UtcNow < playingUntil)
         End Get
     End Property
 
