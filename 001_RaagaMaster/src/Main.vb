@@ -342,7 +342,7 @@ Public Class Main
         rectime.Text = "00:00:00"
     End Sub
 
-    Private Sub Label6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label11.Click
+    Private Sub Label11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label11.Click
         'obselete
     End Sub
 

@@ -32,10 +32,10 @@ Public Class Toolbar
     End Sub
 
     Private Sub tbstop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbstop.Click
-        Main.stp_Click(tbplay, EventArgs.Empty)
+        Main.stp_Click(tbstop, EventArgs.Empty)
     End Sub
 
-    Private Sub ToolStripComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbpitch.SelectedIndexChanged
+    Private Sub tbpitch_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbpitch.SelectedIndexChanged
         Main.pitch.SelectedIndex = tbpitch.SelectedIndex
     End Sub
 
