@@ -348,8 +348,6 @@ LocalError:
             Throw New ArgumentException("File Name Not Specified.")
         End If
 
-        MyReturn = Space(128)
-
         ' Toggles between Paused and Recording. "record capture" on a paused device resumes
         ' the same recording. In Idle nothing is sent and True is still returned.
         If xState = MyState.Paused Then     'Start Recording
